@@ -1,0 +1,115 @@
+Imports System.Net.Mail
+Imports System.Net
+Imports System.IO
+
+Public Class gmaile
+    Private Shared _sendcnt As String
+    Private Shared _pasword As String
+    Private Shared _tocnt As String
+
+    Const MAIN_ST As String = "添付ファイルをデスクトップにダウンロードしてください。"
+    Const SUB_ST As String = "見積計算書"
+
+    Private svfle As New fileworks
+
+    Public Sub sendmail(ByVal fle As String)
+        'ここからメールを送る
+        Dim smtpHost As String = "smtp.gmail.com"
+        Dim smtpPort As Integer = 587
+
+        Dim sendToAddress As String = Me.recnt()
+
+        Dim sendFromAddress As String = Me.reto()
+        Dim subjectContent As String = SUB_ST
+        Dim mainContent As String = MAIN_ST
+
+        Dim MySmtp As New SmtpClient(smtpHost, smtpPort)
+        MySmtp.EnableSsl = True
+        Dim pasw As String = Me.repasw()
+
+        MySmtp.Credentials = New NetworkCredential(sendToAddress, pasw)
+
+        Dim MyMessage As New MailMessage(sendToAddress, sendFromAddress, subjectContent, mainContent)
+
+        '添付つきファイルをセットする
+        Dim attfile As New Attachment(fle)
+        MyMessage.Attachments.Add(attfile)
+        MySmtp.Send(MyMessage)
+
+        attfile.Dispose()
+
+    End Sub
+
+    Public Property sendcnt As String
+        Get
+            Return _sendcnt
+        End Get
+        Set(value As String)
+            _sendcnt = value
+        End Set
+    End Property
+    Public Property pasword As String
+        Get
+            Return _pasword
+        End Get
+        Set(value As String)
+            _pasword = value
+        End Set
+    End Property
+
+    Public Property tocnt As String
+        Get
+            Return _tocnt
+        End Get
+        Set(value As String)
+            _tocnt = value
+        End Set
+    End Property
+
+    Public Sub svcnt()
+        Dim sushin As New StreamWriter(Application.StartupPath & "\" & "acount" & ".ini", False)
+        sushin.WriteLine(_sendcnt)
+        sushin.Close()
+
+    End Sub
+
+    Public Sub svpasw()
+        Dim sushin As New StreamWriter(Application.StartupPath & "\" & "pasword" & ".ini", False)
+        sushin.WriteLine(_pasword)
+        sushin.Close()
+    End Sub
+
+    Public Sub svto()
+        Dim sushin As New StreamWriter(Application.StartupPath & "\" & "toacount" & ".ini", False)
+        sushin.WriteLine(_tocnt)
+        sushin.Close()
+    End Sub
+
+    Public Function recnt() As String
+        Dim kekka As StreamReader
+        Dim nrtext As String
+        kekka = New StreamReader(Application.StartupPath & "\" & "acount" & ".ini")
+        nrtext = kekka.ReadLine
+        kekka.Close()
+        Return nrtext
+    End Function
+
+    Public Function repasw() As String
+        Dim kekka As StreamReader
+        Dim nrtext As String
+        kekka = New StreamReader(Application.StartupPath & "\" & "pasword" & ".ini")
+        nrtext = kekka.ReadLine
+        kekka.Close()
+        Return nrtext
+    End Function
+
+    Public Function reto() As String
+        Dim kekka As StreamReader
+        Dim nrtext As String
+        kekka = New StreamReader(Application.StartupPath & "\" & "toacount" & ".ini")
+        nrtext = kekka.ReadLine
+        kekka.Close()
+        Return nrtext
+    End Function
+
+End Class
