@@ -14,8 +14,8 @@ Public Class gmaile
 
     Public Sub sendmail(ByVal fle As String)
         'ここからメールを送る
-        Dim smtpHost As String = "smtp.gmail.com"
-        Dim smtpPort As Integer = 587
+        Dim smtpHost As String = My.Settings.smtpHost
+        Dim smtpPort As Integer = My.Settings.smtpPort
 
         Dim sendToAddress As String = Me.recnt()
 
