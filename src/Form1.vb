@@ -1277,7 +1277,7 @@ Public Class Form1
             print1 = "TextBox" + CStr(ini1)
 
             'fileworksにデータを送る
-            dspsl.txtvl(Panel1.Controls(print1).Text)
+            dspsl.txtvl(Panel1.Controls.Find(print1, True)(0).Text)
         Next
 
         Dim ini20 As Integer
