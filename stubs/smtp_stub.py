@@ -21,9 +21,11 @@ key = os.path.join(here, "localhost.key")
 mailbox = os.path.abspath(sys.argv[1])
 port = int(sys.argv[2]) if len(sys.argv) > 2 else 2587
 
+# Each certificate gets its own subject: Mono's store files certificates by subject, and
+# cert-sync would drop a new one that shares the subject of one it already trusts.
 if not os.path.exists(cert):
     subprocess.run(["openssl", "req", "-x509", "-newkey", "rsa:2048", "-nodes", "-days", "3650",
-                    "-subj", "/CN=localhost", "-addext", "subjectAltName=DNS:localhost",
+                    "-subj", "/O=smtp stand-in %d/CN=localhost" % time.time_ns(), "-addext", "subjectAltName=DNS:localhost",
                     "-keyout", key, "-out", cert], check=True, capture_output=True)
 subprocess.run(["cert-sync", "--user", cert], check=True, capture_output=True)
 os.makedirs(mailbox, exist_ok=True)
