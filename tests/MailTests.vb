@@ -51,6 +51,7 @@ Public Class MailTests
             fom.TextBox2.Text = "M-7"
             Box(fom, "TextBox70").Text = "2"
             Box(fom, "TextBox90").Text = "3000"
+            fom.Button2.PerformClick()
             fom.Button4.PerformClick()
             fom.Button4.PerformClick()
 
