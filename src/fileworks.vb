@@ -24,10 +24,7 @@ Public Class fileworks
     ''' storage フォルダがなければ作る
     ''' </summary>
     Public Sub formload()
-        Dim strg As String = Application.StartupPath & "\" & STRG_FDR
-        If Not Directory.Exists(strg) Then
-            Directory.CreateDirectory(strg)
-        End If
+        Directory.CreateDirectory(Application.StartupPath & "\" & STRG_FDR)
     End Sub
 
     Public Sub formibent()
@@ -123,9 +120,7 @@ Public Class fileworks
     ''' </summary>
     Public Sub save()
         Dim svfdr As String = Application.StartupPath & "\" & SAVE_FDR
-        If Not Directory.Exists(svfdr) Then
-            Directory.CreateDirectory(svfdr)
-        End If
+        Directory.CreateDirectory(svfdr)
 
         Dim svpath As String = svfdr & "\" & SAVE_FLE
         Call wrtfle(svpath)

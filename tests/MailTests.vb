@@ -78,14 +78,10 @@ Public Class MailTests
         End Try
     End Function
 
-    ''' <summary>The subject, from its encoded word (=?utf-8?Q?...?= or =?utf-8?B?...?=).</summary>
+    ''' <summary>The subject, from its quoted-printable encoded word (=?utf-8?Q?...?=).</summary>
     Private Shared Function Subject(mail As String) As String
-        Dim word As Match = Regex.Match(mail, "(?mi)^Subject: =\?utf-8\?([QB])\?(.*)\?=")
-        If word.Groups(1).Value.ToUpper() = "B" Then
-            Return Encoding.UTF8.GetString(Convert.FromBase64String(word.Groups(2).Value))
-        End If
         Dim bytes As New List(Of Byte)
-        Dim text As String = word.Groups(2).Value.Replace("_", " ")
+        Dim text As String = Regex.Match(mail, "(?mi)^Subject: =\?utf-8\?Q\?(.*)\?=").Groups(1).Value.Replace("_", " ")
         Dim i As Integer = 0
         Do While i < text.Length
             If text(i) = "="c Then
