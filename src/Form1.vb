@@ -20,8 +20,8 @@ Public Class Form1
                     }
     ''' <summary>
     ''' One entry is added per lonum call. Indexes up to 30 are read when Form1_Load lays out the
-    ''' boxes, so at least 31 entries must be present by then. Shared, so the lists outlive a single
-    ''' form.
+    ''' boxes, so at least 31 entries must be present by then. Shared; Form1_Load empties them
+    ''' before locsizret adds them again.
     ''' </summary>
     Private Shared _tlox As New ArrayList()
     Private Shared _tloy As New ArrayList()
@@ -104,10 +104,9 @@ Public Class Form1
         ' The count is taken after formload and formibent, so it counts only values added through
         ' txtst() during those calls; the Clear at the start drops anything left in the Shared
         ' list. artxt is Shared too, and the 0..84 layout used by TextBox_TextChanged, txtbox1 and
-        ' txtbox2 holds only when it is empty before the loops below add to it.
-        If txtst > 0 Then
-            artxt.Clear()                       'グローバル変数
-        End If
+        ' txtbox2 holds only when it is empty before the loops below add to it, so it is emptied
+        ' whether or not saved values came.
+        artxt.Clear()                       'グローバル変数
 #End Region
         ' This is needed so Form1_KeyPress sees keys before the focused box does.
         Me.KeyPreview = True
@@ -157,6 +156,10 @@ Public Class Form1
         callcls.slpix = selpix
         Dim loc As Integer = callcls.slpix
         '倍率をかけてサイズを生成
+        _tlox.Clear()
+        _tloy.Clear()
+        _tsiw.Clear()
+        _tsih.Clear()
         Call callcls.locsizret()
         ' This must follow picturebitmap, which creates g.
         selshow.selmade(g)
@@ -859,7 +862,7 @@ Public Class Form1
 
         For Each fi In aryFi
             '削除実行
-            System.IO.File.Delete(Application.StartupPath + "\storage\" + fi.Name)
+            System.IO.File.Delete(fi.FullName)
         Next
 #End Region
 

@@ -86,6 +86,7 @@ Public Class Form2
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         comst = ComboBox1.SelectedItem ' 顧客名32文字以内！！
+        TextBox1_TextChanged(sender, e)
         TextBox1.Focus()
 
     End Sub

@@ -34,9 +34,13 @@ Public Class gmaile
         '添付つきファイルをセットする
         Dim attfile As New Attachment(fle)
         MyMessage.Attachments.Add(attfile)
-        MySmtp.Send(MyMessage)
-
-        attfile.Dispose()
+        Try
+            MySmtp.Send(MyMessage)
+        Finally
+            attfile.Dispose()
+            MyMessage.Dispose()
+            MySmtp.Dispose()
+        End Try
 
     End Sub
 
@@ -75,7 +79,8 @@ Public Class gmaile
 
     Public Sub svpasw()
         Dim sushin As New StreamWriter(Application.StartupPath & "\" & "pasword" & ".ini", False)
-        sushin.WriteLine(_pasword)
+        'パスワードはこのユーザーだけが戻せる形で保存する
+        sushin.WriteLine(Convert.ToBase64String(ProtectedData.Protect(Text.Encoding.UTF8.GetBytes(_pasword), Nothing, DataProtectionScope.CurrentUser)))
         sushin.Close()
     End Sub
 
@@ -100,7 +105,12 @@ Public Class gmaile
         kekka = New StreamReader(Application.StartupPath & "\" & "pasword" & ".ini")
         nrtext = kekka.ReadLine
         kekka.Close()
-        Return nrtext
+        Try
+            Return Text.Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(nrtext), Nothing, DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            '空のファイル、または保護する前に保存したパスワード
+            Return nrtext
+        End Try
     End Function
 
     Public Function reto() As String

@@ -14,8 +14,8 @@ Public Class selshow
     Private Shared _TXT_NUM13 As Integer
 
     ''' <summary>
-    ''' These four lists are shared and never cleared. Each locsizret call appends 31 entries, but
-    ''' the send loops only read indexes 0 to 30, so only the first call's values are ever sent.
+    ''' These four lists are shared. Each locsizret call empties them and adds 31 entries, so the
+    ''' send loops read the values of the current _slpix.
     ''' </summary>
     Private Shared tlxs As New ArrayList
     Private Shared tlys As New ArrayList
@@ -103,6 +103,10 @@ Public Class selshow
 
         Dim locForm As New Form1
 
+        tlxs.Clear()
+        tlys.Clear()
+        tsws.Clear()
+        tshs.Clear()
         tlxs.Add(82 * _slpix) '得意先(仮)(文字のサイズの関係上82)
         tlys.Add(12 * _slpix) '得意先(仮)
 
@@ -535,6 +539,9 @@ Public Class selshow
 
         ' Disposes the Graphics passed in, so the caller must not draw with g after this returns.
         g.Dispose()
+        For Each res As IDisposable In New IDisposable() {blackPen, blackPen1, blackPen2, font0, font1, font2, font3, fontth, font7, font4}
+            res.Dispose()
+        Next
 
     End Sub
 

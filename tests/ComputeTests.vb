@@ -45,6 +45,15 @@ Public Class ComputeTests
     End Sub
 
     <Fact>
+    Public Sub ASheetOpenedAfterAnotherWorksOutItsOwnFigures()
+        fom.Close()
+        Dim second As Form1 = ShowForm1()
+        Box(second, "TextBox70").Text = "2"
+        Box(second, "TextBox90").Text = "3000"
+        Assert.Equal("6000", Box(second, "TextBox110").Text)
+    End Sub
+
+    <Fact>
     Public Sub WithoutAQuantityTheSetupIsAddedWholeAndAClearedSheetShowsZeros()
         TypeSheet()
         Assert.Equal(9000D + 4500D, Figure("TextBox192"))

@@ -62,6 +62,9 @@ Public Class FileworksTests
         search.TextBox1.Text = number.Substring(0, number.Length - 2)
 
         Assert.Equal(1, search.ListView1.Items.Count)
+        search.ComboBox1.SelectedItem = "garnozo"
+        Assert.Equal(0, search.ListView1.Items.Count)
+        search.ComboBox1.SelectedItem = "torvidex"
         Dim found As ListViewItem = search.ListView1.Items(0)
         Assert.Equal(number, found.Text)
         Assert.Equal(CStr(File.GetLastWriteTime(Path.Combine(data, "torvidex", number & ".ini"))), found.SubItems(1).Text)

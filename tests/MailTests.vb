@@ -26,7 +26,7 @@ Public Class MailTests
 
         Assert.False(fom.Button5.Enabled Or fom.Button6.Enabled Or fom.Button8.Enabled)
         Assert.Equal("office@example.com", File.ReadAllLines(Path.Combine(Application.StartupPath, "acount.ini"))(0))
-        Assert.Equal("s3cret", File.ReadAllLines(Path.Combine(Application.StartupPath, "pasword.ini"))(0))
+        Assert.DoesNotContain("s3cret", File.ReadAllText(Path.Combine(Application.StartupPath, "pasword.ini")))
         Assert.Equal("buyer@example.com", File.ReadAllLines(Path.Combine(Application.StartupPath, "toacount.ini"))(0))
 
         Dim again As Form1 = ShowForm1()

@@ -10,6 +10,7 @@ Public Class StartTests
     <Fact>
     Public Sub TheStartLaysOutTheSheetAndShowsTheSavedAccount()
         File.WriteAllText(Path.Combine(Application.StartupPath, "acount.ini"), "estimate@example.com" & vbCrLf)
+        File.WriteAllText(Path.Combine(Application.StartupPath, "pasword.ini"), "saved before" & vbCrLf)
 
         Dim fom As Form1 = ShowForm1()
 
@@ -19,9 +20,22 @@ Public Class StartTests
         Assert.Equal(" 材質", Box(fom, "TextBox200").Text)
         Assert.Equal("レ", Box(fom, "TextBox220").Text)
         Assert.Equal("estimate@example.com", fom.sendtxt.Text)
+        Assert.Equal("saved before", fom.pastxt.Text)
         Assert.False(fom.sendtxt.Enabled)
         fom.Button7.PerformClick()
         Assert.True(fom.sendtxt.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub EachLayoutIsBuiltAfresh()
+        Dim layout As New selshow With {.slpix = 1}
+        layout.locsizret()
+        layout.slpix = 3
+        layout.locsizret()
+
+        Dim tlxs As ArrayList = CType(GetType(selshow).GetField("tlxs", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), ArrayList)
+        Assert.Equal(31, tlxs.Count)
+        Assert.Equal(82 * 3, tlxs(0))
     End Sub
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -8,16 +6,11 @@ Imports System.Reflection
 ''' </summary>
 Module TestApp
 
-    ''' <summary>
-    ''' No form open and storage empty. The grid list artxt is Shared, and the program refills it
-    ''' whenever a new Form1 restores a sheet; a test's fresh Form1 restores none, so it starts
-    ''' with the list empty, as at the program's start.
-    ''' </summary>
+    ''' <summary>No form open and storage empty.</summary>
     Public Sub FreshStart()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             f.Close()
         Next
-        CType(GetType(Form1).GetField("artxt", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), ArrayList).Clear()
         Dim storage As String = Path.Combine(Application.StartupPath, "storage")
         If Directory.Exists(storage) Then
             For Each fle As String In Directory.GetFiles(storage)
