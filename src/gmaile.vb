@@ -10,16 +10,14 @@ Public Class gmaile
     Const MAIN_ST As String = "添付ファイルをデスクトップにダウンロードしてください。"
     Const SUB_ST As String = "見積計算書"
 
-    Private svfle As New fileworks
-
     Public Sub sendmail(ByVal fle As String)
         'ここからメールを送る
         Dim smtpHost As String = My.Settings.smtpHost
         Dim smtpPort As Integer = My.Settings.smtpPort
 
-        Dim sendToAddress As String = Me.recnt()
+        Dim sendFromAddress As String = Me.recnt()
 
-        Dim sendFromAddress As String = Me.reto()
+        Dim sendToAddress As String = Me.reto()
         Dim subjectContent As String = SUB_ST
         Dim mainContent As String = MAIN_ST
 
@@ -27,9 +25,9 @@ Public Class gmaile
         MySmtp.EnableSsl = True
         Dim pasw As String = Me.repasw()
 
-        MySmtp.Credentials = New NetworkCredential(sendToAddress, pasw)
+        MySmtp.Credentials = New NetworkCredential(sendFromAddress, pasw)
 
-        Dim MyMessage As New MailMessage(sendToAddress, sendFromAddress, subjectContent, mainContent)
+        Dim MyMessage As New MailMessage(sendFromAddress, sendToAddress, subjectContent, mainContent)
 
         '添付つきファイルをセットする
         Dim attfile As New Attachment(fle)
