@@ -63,8 +63,6 @@ Public Class Form1
 
 #Region "初期化"
     Private Shared tempfle As String        'TEMP
-    '引数から文字情報を得る場合
-    Private txtnet As New selshow
 #End Region
 
 
@@ -154,7 +152,6 @@ Public Class Form1
         Call picturebitmap()
         '値の参照渡し
         callcls.slpix = selpix
-        Dim loc As Integer = callcls.slpix
         '倍率をかけてサイズを生成
         _tlox.Clear()
         _tloy.Clear()
@@ -1475,10 +1472,8 @@ Public Class Form1
 
         setxt = sendtxt.Text
 
-        Dim restr As String
         Dim sndcnt1 As gmaile = New gmaile
         sndcnt1.sendcnt = setxt
-        restr = sndcnt1.sendcnt
 
         sndcnt1.svcnt()
 
@@ -1493,8 +1488,6 @@ Public Class Form1
 
         sndcnt.pasword = patxt
 
-        Dim repsw As String
-        repsw = sndcnt.pasword
         sndcnt.svpasw()
         Button8.Enabled = False    '保存系 
         pastxt.Enabled = False     'パス
@@ -1508,8 +1501,6 @@ Public Class Form1
 
         sndcnt.tocnt = ttxt
 
-        Dim reto As String
-        reto = sndcnt.tocnt
         sndcnt.svto()
 
         '無効 

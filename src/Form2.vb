@@ -57,25 +57,20 @@ Public Class Form2
 
     Public Sub ListView1_DoubleClick(sender As Object, e As EventArgs) Handles ListView1.DoubleClick
 
-        Dim ctstname As String
         If ListView1.SelectedItems Is Nothing OrElse ListView1.SelectedItems.Count = 0 Then
             Exit Sub
         End If
 
         Dim fom As New Form1()
 
-        ctstname = ListView1.SelectedItems(0).Text
         fulnme = CStr(ListView1.SelectedItems(0).Tag)
 
         fom.Show(fulnme)
 
-        Dim savepath As New fileworks()
-        savepath.opnfle = fulnme
+        Dim files As New fileworks()
+        files.opnfle = fulnme
 
-        Dim pathstring As String
-        pathstring = savepath.opnfle
-
-        savepath.iniread()
+        files.iniread()
 
         Me.Close()
     End Sub
