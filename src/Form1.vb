@@ -39,10 +39,10 @@ Public Class Form1
 
 #Region "参照型定義クラス"
     'フォームで発生したイベント処理
-    Private WithEvents sho As New fileworks
-    Dim dspsl As New fileworks
-    Dim sndcnt As New gmaile
-    Dim callcls As New selshow
+    Private WithEvents loader As New fileworks
+    Dim files As New fileworks
+    Dim mailer As New gmaile
+    Dim sheetlayout As New selshow
 #End Region
 
 
@@ -79,9 +79,9 @@ Public Class Form1
 
 #Region "初期化"
         'フォームロード時の処理
-        dspsl.formload()
+        files.formload()
         'イベント起動
-        sho.formibent()
+        loader.formibent()
 #End Region
 
 
@@ -115,13 +115,13 @@ Public Class Form1
 
         Dim recnt As String
         '送信アドレス表示
-        recnt = sndcnt.recnt()
+        recnt = mailer.recnt()
         'テキスト表示
         sendtxt.Text = recnt
 
         'POP
         Dim rpasw As String
-        rpasw = sndcnt.repasw()
+        rpasw = mailer.repasw()
         pastxt.Text = rpasw
 
         '無効
@@ -136,28 +136,28 @@ Public Class Form1
 
         'RECIEVE
         Dim enty As String
-        enty = sndcnt.reto()
+        enty = mailer.reto()
         totxt.Text = enty
 #End Region
 
 
 
         'TEXTBOX LOCATIONを取得
-        dspsl.txt13(TXT_NUM)
+        files.txt13(TXT_NUM)
         '枠作成用
-        callcls.txt13(TXT_NUM)
+        sheetlayout.txt13(TXT_NUM)
 
 #Region "イメージボックス切り取り分離"
         'イメージボックス用処理
         Call picturebitmap()
         '値の参照渡し
-        callcls.slpix = selpix
+        sheetlayout.slpix = selpix
         '倍率をかけてサイズを生成
         _tlox.Clear()
         _tloy.Clear()
         _tsiw.Clear()
         _tsih.Clear()
-        Call callcls.locsizret()
+        Call sheetlayout.locsizret()
         ' This must follow picturebitmap, which creates g.
         selshow.selmade(g)
 #End Region
@@ -748,7 +748,7 @@ Public Class Form1
 #Region "表示処理"
 
         ' Values are restored only when saved values were added; otherwise the defaults set above
-        ' stay. Each box's slot follows the save order in dspslmesod, e.g. slot 43 is TextBox70
+        ' stay. Each box's slot follows the save order in sendvalues, e.g. slot 43 is TextBox70
         ' and slot 122 is TextBox200.
         If txtst > 0 Then
             'array領域に入力して置いた値を画面上に表示する
@@ -977,9 +977,9 @@ Public Class Form1
 
     End Sub
 
-    Private Sub sho_do(ByVal sender As Object, ByVal e As System.EventArgs) Handles sho.dopop
+    Private Sub loader_dopop(ByVal sender As Object, ByVal e As System.EventArgs) Handles loader.dopop
         'fileworksのイベント通過後
-        dspsl.inredmesod()
+        files.inredmesod()
     End Sub
 
     ''' <summary>
@@ -1005,9 +1005,9 @@ Public Class Form1
             ByVal e As System.EventArgs) Handles Button9.Click
 
         'メソッド呼び出し
-        dspsl.opnfledlg()
+        files.opnfledlg()
         Try
-            dspsl.iniread()
+            files.iniread()
 
         Catch se As Exception
             ' Any exception from iniread ends here with the message and the form stays open; the
@@ -1118,7 +1118,7 @@ Public Class Form1
 #Region "イメージボックス内にテキストボックス追加し選択情報"
 
     ''' <summary>
-    ''' Appends one saved value. Values must arrive in the slot order dspslmesod writes, since
+    ''' Appends one saved value. Values must arrive in the slot order sendvalues writes, since
     ''' Form1_Load reads them back by position.
     ''' </summary>
     Public Sub txtst(ByVal item As String)
@@ -1223,19 +1223,19 @@ Public Class Form1
 
         'fileworksに記入済みテキストを送る
 
-        dspsl._txtvlclr()
+        files._txtvlclr()
 
         'from form1　to fileworks
-        Call dspslmesod()
+        Call sendvalues()
 
         Dim ini1 As Integer
         For ini1 = 0 To 4
-            dspsl.cstmr(COMPNY(ini1))
+            files.cstmr(COMPNY(ini1))
         Next
 
-        ' dspsl now holds this sheet's 266 values, cleared before dspslmesod, followed by the five
+        ' files now holds this sheet's 266 values, cleared before sendvalues, followed by the five
         ' customer names in array order.
-        dspsl.svfle()
+        files.svfle()
 
     End Sub
 #End Region
@@ -1259,7 +1259,7 @@ Public Class Form1
 
     '保存
     '検索
-    Private Sub dspslmesod()
+    Private Sub sendvalues()
 
         ' Sends all 266 sheet values to fileworks in a fixed order. The order is TextBox1..13
         ' (slots 0..12), TextBox20..25 (13..18), the eight 12-row columns 30, 50, 70, 90, 110,
@@ -1277,7 +1277,7 @@ Public Class Form1
             print1 = "TextBox" + CStr(ini1)
 
             'fileworksにデータを送る
-            dspsl.txtvl(Panel1.Controls.Find(print1, True)(0).Text)
+            files.txtvl(Panel1.Controls.Find(print1, True)(0).Text)
         Next
 
         Dim ini20 As Integer
@@ -1285,7 +1285,7 @@ Public Class Form1
             '文字部見出項目
             print7 = "TextBox" + CStr(ini20 + 20)
 
-            dspsl.txtvl(PictureBox1.Controls(print7).Text)
+            files.txtvl(PictureBox1.Controls(print7).Text)
 
         Next
 
@@ -1294,14 +1294,14 @@ Public Class Form1
             '文字部見出項目
             print14 = "TextBox" + CStr(ini30 + 30)
 
-            dspsl.txtvl(PictureBox1.Controls(print14).Text)
+            files.txtvl(PictureBox1.Controls(print14).Text)
         Next
 
         Dim ini50 As Integer
         For ini50 = 0 To 11
 
             print20 = "TextBox" + CStr(ini50 + 50)
-            dspsl.txtvl(PictureBox1.Controls(print20).Text)
+            files.txtvl(PictureBox1.Controls(print20).Text)
 
         Next
 
@@ -1309,7 +1309,7 @@ Public Class Form1
         For ini70 = 0 To 11
 
             print21 = "TextBox" + CStr(ini70 + 70)
-            dspsl.txtvl(PictureBox1.Controls(print21).Text)
+            files.txtvl(PictureBox1.Controls(print21).Text)
 
         Next
 
@@ -1317,7 +1317,7 @@ Public Class Form1
         For ini90 = 0 To 11
 
             print22 = "TextBox" + CStr(ini90 + 90)
-            dspsl.txtvl(PictureBox1.Controls(print22).Text)
+            files.txtvl(PictureBox1.Controls(print22).Text)
 
         Next
 
@@ -1326,7 +1326,7 @@ Public Class Form1
         For ini110 = 0 To 11
 
             print8 = "TextBox" + CStr(ini110 + 110)
-            dspsl.txtvl(PictureBox1.Controls(print8).Text)
+            files.txtvl(PictureBox1.Controls(print8).Text)
 
         Next
 
@@ -1335,7 +1335,7 @@ Public Class Form1
 
             print9 = "TextBox" + CStr(ini130 + 130)
 
-            dspsl.txtvl(PictureBox1.Controls(print9).Text)
+            files.txtvl(PictureBox1.Controls(print9).Text)
 
         Next
 
@@ -1346,7 +1346,7 @@ Public Class Form1
             print10 = "TextBox" + CStr(ini150 + 150)
 
 
-            dspsl.txtvl(PictureBox1.Controls(print10).Text)
+            files.txtvl(PictureBox1.Controls(print10).Text)
 
         Next
 
@@ -1354,7 +1354,7 @@ Public Class Form1
         For ini170 = 0 To 11
 
             print11 = "TextBox" + CStr(ini170 + 170)
-            dspsl.txtvl(PictureBox1.Controls(print11).Text)
+            files.txtvl(PictureBox1.Controls(print11).Text)
 
         Next
 
@@ -1365,7 +1365,7 @@ Public Class Form1
         For pitinita = 0 To 6
 
             print12 = "TextBox" + CStr(pitinita + 190)
-            dspsl.txtvl(PictureBox1.Controls(print12).Text)
+            files.txtvl(PictureBox1.Controls(print12).Text)
 
         Next
         '加工
@@ -1373,14 +1373,14 @@ Public Class Form1
         For pitinitv = 0 To 17
             print13 = "TextBox" + CStr(pitinitv + 200)
             '文字部見出項目
-            dspsl.txtvl(PictureBox1.Controls(print13).Text)
+            files.txtvl(PictureBox1.Controls(print13).Text)
         Next
 
         Dim pitinit As Integer
         For pitinit = 0 To 17
 
             print15 = "TextBox" + CStr(pitinit + 220)
-            dspsl.txtvl(PictureBox1.Controls(print15).Text)
+            files.txtvl(PictureBox1.Controls(print15).Text)
 
         Next
 
@@ -1390,7 +1390,7 @@ Public Class Form1
 
             print16 = "TextBox" + CStr(pitinitw + 240)
 
-            dspsl.txtvl(PictureBox1.Controls(print16).Text)
+            files.txtvl(PictureBox1.Controls(print16).Text)
 
         Next
 
@@ -1399,7 +1399,7 @@ Public Class Form1
 
             print17 = "TextBox" + CStr(pitinitx + 260)
 
-            dspsl.txtvl(PictureBox1.Controls(print17).Text)
+            files.txtvl(PictureBox1.Controls(print17).Text)
 
         Next
 
@@ -1408,7 +1408,7 @@ Public Class Form1
 
             print6 = "TextBox" + CStr(pitinity + 280)
 
-            dspsl.txtvl(PictureBox1.Controls(print6).Text)
+            files.txtvl(PictureBox1.Controls(print6).Text)
 
         Next
 
@@ -1419,14 +1419,14 @@ Public Class Form1
             print18 = "TextBox" + CStr(pitinitz + 300)
 
 
-            dspsl.txtvl(PictureBox1.Controls(print18).Text)
+            files.txtvl(PictureBox1.Controls(print18).Text)
 
         Next
         Dim pitinita2 As Integer
         For pitinita2 = 0 To 17
 
             print2 = "TextBox" + CStr(pitinita2 + 320)
-            dspsl.txtvl(PictureBox1.Controls(print2).Text)
+            files.txtvl(PictureBox1.Controls(print2).Text)
 
         Next
 
@@ -1434,7 +1434,7 @@ Public Class Form1
         For pitinita3 = 0 To 17
 
             print3 = "TextBox" + CStr(pitinita3 + 340)
-            dspsl.txtvl(PictureBox1.Controls(print3).Text)
+            files.txtvl(PictureBox1.Controls(print3).Text)
 
         Next
 
@@ -1446,15 +1446,15 @@ Public Class Form1
         '①見積計算書を保存
         '②メール送信
 
-        Call dspslmesod()
-        dspsl.save()
+        Call sendvalues()
+        files.save()
 
         ' The values are sent and saved first, then sendmail gets tempfle; the text list is
         ' cleared only after sending.
-        sndcnt.sendmail(tempfle)
+        mailer.sendmail(tempfle)
 
         '初期化
-        dspsl._txtvlclr()
+        files._txtvlclr()
 
     End Sub
 
@@ -1472,10 +1472,10 @@ Public Class Form1
 
         setxt = sendtxt.Text
 
-        Dim sndcnt1 As gmaile = New gmaile
-        sndcnt1.sendcnt = setxt
+        Dim accountmailer As gmaile = New gmaile
+        accountmailer.sendcnt = setxt
 
-        sndcnt1.svcnt()
+        accountmailer.svcnt()
 
         Button5.Enabled = False    '保存系 
         sendtxt.Enabled = False     'メール
@@ -1486,9 +1486,9 @@ Public Class Form1
 
         patxt = pastxt.Text
 
-        sndcnt.pasword = patxt
+        mailer.pasword = patxt
 
-        sndcnt.svpasw()
+        mailer.svpasw()
         Button8.Enabled = False    '保存系 
         pastxt.Enabled = False     'パス
     End Sub
@@ -1499,9 +1499,9 @@ Public Class Form1
 
         ttxt = totxt.Text
 
-        sndcnt.tocnt = ttxt
+        mailer.tocnt = ttxt
 
-        sndcnt.svto()
+        mailer.svto()
 
         '無効 
         Button6.Enabled = False    '保存系
