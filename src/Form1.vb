@@ -938,10 +938,7 @@ Public Class Form1
 
         Dim ipct8 As Integer
         For ipct8 = 78 To 84
-            Dim str As String
-            ' txteror overwrites st before reading it, so the unassigned str passed here does not
-            ' change the result.
-            txteror(str, ipct8)
+            txteror("", ipct8)
             cls.ctx1(CType(artxt(ipct8), TextBox).Text)
         Next
 
@@ -954,24 +951,24 @@ Public Class Form1
     ''' full-width digit, a minus sign or a comma shows the message and empties the box. The number
     ''' of dots is not checked, so "1.2.3" passes.
     ''' </summary>
-    Private Sub txteror(ByVal st As String, ByVal int As Integer)
+    Private Sub txteror(ByVal st As String, ByVal index As Integer)
 
         Dim ir, sr, other As Integer
         ir = 1
         sr = 0
-        other = Len(CType(artxt(int), TextBox).Text)
+        other = Len(CType(artxt(index), TextBox).Text)
 
         ' Mid is 1-based, hence 1 to Len. Once the box is emptied, Mid past the end returns "",
         ' which the "" case accepts, so at most one message shows per call.
         For sr = ir To other                                '一文字づつ数字かどうかを確認
-            st = Mid(CType(artxt(int), TextBox).Text, sr, 1)
+            st = Mid(CType(artxt(index), TextBox).Text, sr, 1)
             Select Case st
                 Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9", ".", ""
                 Case Else
                     MsgBox("数字以外の文字は入力できません。", MsgBoxStyle.Exclamation)
                     ' Emptying the box raises TextChanged, which reruns TextBox_TextChanged from
                     ' the start before this loop continues.
-                    CType(artxt(int), TextBox).Text = ""
+                    CType(artxt(index), TextBox).Text = ""
             End Select
         Next
 

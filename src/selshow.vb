@@ -324,11 +324,10 @@ Public Class selshow
     Public Shared Sub selmade(ByVal g As Graphics)
 
         Dim al As Collections.ArrayList
-        Dim ij, k, m As Integer
+        Dim ij, k As Integer
         Dim blackPen As New System.Drawing.Pen(System.Drawing.Color.Black, 1)
         Dim blackPen1 As New System.Drawing.Pen(System.Drawing.Color.Black, 2)
         Dim blackPen2 As New System.Drawing.Pen(System.Drawing.Color.Black, 3)
-        Dim px, py, idx1, idx2, y, z As Integer
         Dim fSize As New Decimal(7.0)
         Dim fSize1 As New Decimal(9.0)
         Dim fSize2 As New Decimal(10.5)
