@@ -1263,58 +1263,56 @@ Public Class Form1
         ' 130, 150 and 170 (19..114), TextBox190..196 (115..121), then the eight 18-row columns
         ' 200..340 (122..265). Form1_Load reads _txtst back by these same slots, so a change here
         ' needs the same change there.
-        Dim print1, print2, print3, print6, print7, print8, _
-                print9, print10, print11, print12, print13, print14, print15, _
-                print16, print17, print18, print20, print21, print22 As String
+        Dim boxname As String
 
         'TEXT初期化
         Dim ini1 As Integer
         For ini1 = 1 To TXT_NUM
             'テキストの名前
-            print1 = "TextBox" + CStr(ini1)
+            boxname = "TextBox" + CStr(ini1)
 
             'fileworksにデータを送る
-            files.txtvl(Panel1.Controls.Find(print1, True)(0).Text)
+            files.txtvl(Panel1.Controls.Find(boxname, True)(0).Text)
         Next
 
         Dim ini20 As Integer
         For ini20 = 0 To 5
             '文字部見出項目
-            print7 = "TextBox" + CStr(ini20 + 20)
+            boxname = "TextBox" + CStr(ini20 + 20)
 
-            files.txtvl(PictureBox1.Controls(print7).Text)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
         Dim ini30 As Integer
         For ini30 = 0 To 11
             '文字部見出項目
-            print14 = "TextBox" + CStr(ini30 + 30)
+            boxname = "TextBox" + CStr(ini30 + 30)
 
-            files.txtvl(PictureBox1.Controls(print14).Text)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
         Next
 
         Dim ini50 As Integer
         For ini50 = 0 To 11
 
-            print20 = "TextBox" + CStr(ini50 + 50)
-            files.txtvl(PictureBox1.Controls(print20).Text)
+            boxname = "TextBox" + CStr(ini50 + 50)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
         Dim ini70 As Integer
         For ini70 = 0 To 11
 
-            print21 = "TextBox" + CStr(ini70 + 70)
-            files.txtvl(PictureBox1.Controls(print21).Text)
+            boxname = "TextBox" + CStr(ini70 + 70)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
         Dim ini90 As Integer
         For ini90 = 0 To 11
 
-            print22 = "TextBox" + CStr(ini90 + 90)
-            files.txtvl(PictureBox1.Controls(print22).Text)
+            boxname = "TextBox" + CStr(ini90 + 90)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
@@ -1322,17 +1320,17 @@ Public Class Form1
         Dim ini110 As Integer
         For ini110 = 0 To 11
 
-            print8 = "TextBox" + CStr(ini110 + 110)
-            files.txtvl(PictureBox1.Controls(print8).Text)
+            boxname = "TextBox" + CStr(ini110 + 110)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
         Dim ini130 As Integer
         For ini130 = 0 To 11
 
-            print9 = "TextBox" + CStr(ini130 + 130)
+            boxname = "TextBox" + CStr(ini130 + 130)
 
-            files.txtvl(PictureBox1.Controls(print9).Text)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
@@ -1340,18 +1338,18 @@ Public Class Form1
         Dim ini150 As Integer
         For ini150 = 0 To 11
 
-            print10 = "TextBox" + CStr(ini150 + 150)
+            boxname = "TextBox" + CStr(ini150 + 150)
 
 
-            files.txtvl(PictureBox1.Controls(print10).Text)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
         Dim ini170 As Integer
         For ini170 = 0 To 11
 
-            print11 = "TextBox" + CStr(ini170 + 170)
-            files.txtvl(PictureBox1.Controls(print11).Text)
+            boxname = "TextBox" + CStr(ini170 + 170)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
@@ -1361,23 +1359,23 @@ Public Class Form1
         Dim pitinita As Integer
         For pitinita = 0 To 6
 
-            print12 = "TextBox" + CStr(pitinita + 190)
-            files.txtvl(PictureBox1.Controls(print12).Text)
+            boxname = "TextBox" + CStr(pitinita + 190)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
         '加工
         Dim pitinitv As Integer
         For pitinitv = 0 To 17
-            print13 = "TextBox" + CStr(pitinitv + 200)
+            boxname = "TextBox" + CStr(pitinitv + 200)
             '文字部見出項目
-            files.txtvl(PictureBox1.Controls(print13).Text)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
         Next
 
         Dim pitinit As Integer
         For pitinit = 0 To 17
 
-            print15 = "TextBox" + CStr(pitinit + 220)
-            files.txtvl(PictureBox1.Controls(print15).Text)
+            boxname = "TextBox" + CStr(pitinit + 220)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
@@ -1385,27 +1383,27 @@ Public Class Form1
         Dim pitinitw As Integer
         For pitinitw = 0 To 17
 
-            print16 = "TextBox" + CStr(pitinitw + 240)
+            boxname = "TextBox" + CStr(pitinitw + 240)
 
-            files.txtvl(PictureBox1.Controls(print16).Text)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
         Dim pitinitx As Integer
         For pitinitx = 0 To 17
 
-            print17 = "TextBox" + CStr(pitinitx + 260)
+            boxname = "TextBox" + CStr(pitinitx + 260)
 
-            files.txtvl(PictureBox1.Controls(print17).Text)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
         Dim pitinity As Integer
         For pitinity = 0 To 17
 
-            print6 = "TextBox" + CStr(pitinity + 280)
+            boxname = "TextBox" + CStr(pitinity + 280)
 
-            files.txtvl(PictureBox1.Controls(print6).Text)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
@@ -1413,25 +1411,25 @@ Public Class Form1
         Dim pitinitz As Integer
         For pitinitz = 0 To 17
 
-            print18 = "TextBox" + CStr(pitinitz + 300)
+            boxname = "TextBox" + CStr(pitinitz + 300)
 
 
-            files.txtvl(PictureBox1.Controls(print18).Text)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
         Dim pitinita2 As Integer
         For pitinita2 = 0 To 17
 
-            print2 = "TextBox" + CStr(pitinita2 + 320)
-            files.txtvl(PictureBox1.Controls(print2).Text)
+            boxname = "TextBox" + CStr(pitinita2 + 320)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
         Dim pitinita3 As Integer
         For pitinita3 = 0 To 17
 
-            print3 = "TextBox" + CStr(pitinita3 + 340)
-            files.txtvl(PictureBox1.Controls(print3).Text)
+            boxname = "TextBox" + CStr(pitinita3 + 340)
+            files.txtvl(PictureBox1.Controls(boxname).Text)
 
         Next
 
