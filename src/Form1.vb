@@ -163,7 +163,7 @@ Public Class Form1
 #End Region
 
         Dim xx As Integer
-        For xx = 0 To 12
+        For xx = 0 To TXT_NUM - 1
             'テキストの名前
             txcont = "TextBox" + CStr(xx + 1)
             ' TextBox1..13 stay in Panel1 over cells 0..12, inset 4 px: a cell at (100, 50) sized
@@ -755,7 +755,7 @@ Public Class Form1
 
             'デフォルト値を表示
             Dim pctx As Integer
-            For pctx = 0 To 12
+            For pctx = 0 To TXT_NUM - 1
                 'ループ式文字テキスト名
                 txcont = "Textbox" + CStr(pctx + 1)
 

@@ -341,9 +341,7 @@ Public Class selshow
         Dim fontth As New Font("ＭＳ Ｐゴシック", fSizeh, FontStyle.Regular)
         Dim font7 As New Font("ＭＳ Ｐゴシック", fSize7, FontStyle.Regular)
         Dim font4 As New Font("ＭＳ Ｐゴシック", fSize2, FontStyle.Bold)
-        ' The frame's right and bottom edges are derived from slx25 and sey20. Changing either one
-        ' means changing this width or height to match.
-        g.DrawRectangle(blackPen, slx1 * _slpix, sey0 * _slpix, 273 * _slpix, 176 * _slpix)
+        g.DrawRectangle(blackPen, slx1 * _slpix, sey0 * _slpix, (slx25 - slx1) * _slpix, (sey20 - sey0) * _slpix)
         g.DrawLine(blackPen, slx1 * _slpix, sey1 * _slpix, slx12 * _slpix, sey1 * _slpix) '横線
         g.DrawLine(blackPen, slx1 * _slpix, sey2 * _slpix, slx12 * _slpix, sey2 * _slpix)
         g.DrawLine(blackPen, slx1 * _slpix, sey3 * _slpix, slx12 * _slpix, sey3 * _slpix)
@@ -429,7 +427,7 @@ Public Class selshow
         g.DrawLine(blackPen, slx3 * _slpix, sey4 * _slpix, slx3 * _slpix, sey5 * _slpix) '熱処理費
 
         g.DrawLine(blackPen, slx13 * _slpix, sey9 * _slpix, slx13 * _slpix, sey12 * _slpix)
-        g.DrawLine(blackPen, sey7 * _slpix, sey9 * _slpix, sey7 * _slpix, sey12 * _slpix)
+        g.DrawLine(blackPen, slx14 * _slpix, sey9 * _slpix, slx14 * _slpix, sey12 * _slpix)
 
         g.DrawLine(blackPen, slx15 * _slpix, sey10 * _slpix, slx15 * _slpix, sey12 * _slpix)
         g.DrawLine(blackPen, slx16 * _slpix, sey10 * _slpix, slx16 * _slpix, sey12 * _slpix)
@@ -450,7 +448,7 @@ Public Class selshow
         g.DrawLine(blackPen, slx23 * _slpix, sey15 * _slpix, slx23 * _slpix, sey12 * _slpix)
         g.DrawLine(blackPen, slx24 * _slpix, sey15 * _slpix, slx24 * _slpix, sey12 * _slpix)
 
-        g.DrawString("見積計算書（仕様書）", font3, Brushes.Black, 12 * _slpix, 12 * _slpix)
+        g.DrawString("見積計算書（仕様書）", font3, Brushes.Black, slx1 * _slpix, 12 * _slpix)
         g.DrawString("得意先", font2, Brushes.Black, 65 * _slpix, 12 * _slpix)
 
         g.DrawString("図番", font1, Brushes.Black, (slx1 + 1) * _slpix, (sey0 + 1) * _slpix)
@@ -532,9 +530,9 @@ Public Class selshow
         ' frame top at 22.
         g.DrawLine(blackPen, 65 * _slpix, 20 * _slpix, 135 * _slpix, 20 * _slpix)
 
-        ' Divider at x=150 (slx12) over the full frame height. It separates the cost area from the
+        ' Divider at slx12 over the full frame height. It separates the cost area from the
         ' checklist.
-        g.DrawLine(blackPen, 150 * _slpix, 22 * _slpix, 150 * _slpix, 198 * _slpix)
+        g.DrawLine(blackPen, slx12 * _slpix, sey0 * _slpix, slx12 * _slpix, sey20 * _slpix)
 
         ' Disposes the Graphics passed in, so the caller must not draw with g after this returns.
         g.Dispose()
