@@ -1,6 +1,6 @@
 Public Class Form2
-    Private Const DATA_FILE As String = "data"
-    Private comst As String
+    Private Const DATA_FDR As String = "data"
+    Private customer As String
     Private fulnme As String
     Private Shared _cstmrf2 As New ArrayList()
     Public Overloads Sub Show(ByVal value As String)
@@ -23,7 +23,7 @@ Public Class Form2
         If TextBox1.Text = "" Then
 
         Else
-            Dim dir As New System.IO.DirectoryInfo(Application.StartupPath & "\" & DATA_FILE & "\" & comst)
+            Dim dir As New System.IO.DirectoryInfo(Application.StartupPath & "\" & DATA_FDR & "\" & customer)
             Dim fils As System.IO.FileInfo()
             Dim fil As System.IO.FileInfo
             Dim fname As String
@@ -80,7 +80,7 @@ Public Class Form2
 
 
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
-        comst = ComboBox1.SelectedItem ' 顧客名32文字以内！！
+        customer = ComboBox1.SelectedItem ' 顧客名32文字以内！！
         TextBox1_TextChanged(sender, e)
         TextBox1.Focus()
 

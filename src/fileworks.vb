@@ -4,7 +4,7 @@ Imports System.IO
 ''' 見積計算書のファイル処理。シートの値を1行に1つずつ、UTF-8 の .ini ファイルに書き出し、読み戻す。
 ''' </summary>
 Public Class fileworks
-    Private Const DATA_FILE As String = "data"          '保存先フォルダ
+    Private Const DATA_FDR As String = "data"          '保存先フォルダ
     Private Const STRG_FDR As String = "storage"        '開くファイルの一時置き場
     Private Const SAVE_FDR As String = "svfolder"       '送信用フォルダ
     Private Const SAVE_FLE As String = "save.ini"       '送信用ファイル
@@ -68,7 +68,7 @@ Public Class fileworks
     ''' </summary>
     Public Sub opnfledlg()
         Dim dlg As New OpenFileDialog
-        dlg.InitialDirectory = Application.StartupPath & "\" & DATA_FILE
+        dlg.InitialDirectory = Application.StartupPath & "\" & DATA_FDR
         dlg.Filter = "見積計算書(*.ini)|*.ini"
         If dlg.ShowDialog() = DialogResult.OK Then
             _opnfle = dlg.FileName
@@ -109,7 +109,7 @@ Public Class fileworks
             cst = _txtvl(0)
         End If
 
-        Call wrtfle(Application.StartupPath & "\" & DATA_FILE & "\" & cst & "\" & _txtvl(1) & ".ini")
+        Call wrtfle(Application.StartupPath & "\" & DATA_FDR & "\" & cst & "\" & _txtvl(1) & ".ini")
 
         _txtvl.Clear()
         _cstmr.Clear()
