@@ -19,8 +19,8 @@ Public Class Form1
                     "drasaro", "torvidex", "garnozo", "", "その他"
                     }
     ''' <summary>
-    ''' One entry is added per lonum call. Indexes up to 30 are read when Form1_Load lays out the
-    ''' boxes, so at least 31 entries must be present by then. Shared; Form1_Load empties them
+    ''' One entry is added per lonum call. Indexes up to 30 are read when Form1_Shown lays out the
+    ''' boxes, so at least 31 entries must be present by then. Shared; Form1_Shown empties them
     ''' before locsizret adds them again.
     ''' </summary>
     Private Shared _tlox As New ArrayList()
@@ -55,9 +55,6 @@ Public Class Form1
     Public Overloads Sub Show(ByVal value As String)
     End Sub
 
-    Dim setxt As String                     'SEND
-    Dim patxt As String                     'PASS
-    Dim ttxt As String                      'TO
     Dim _multi1 As New ArrayList()
     Dim _multi2 As New ArrayList()
 
@@ -72,7 +69,7 @@ Public Class Form1
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks>全てのテキストボックスの値を格納</remarks>
-    Public Sub Form1_Load(ByVal sender As Object, _
+    Public Sub Form1_Shown(ByVal sender As Object, _
                               ByVal e As System.EventArgs) Handles Me.Shown
         'クリア用
         _txtst.Clear()
@@ -113,16 +110,11 @@ Public Class Form1
 #Region "メール暗号化 SENDRECIEVE"
         'SENDCOUNT
 
-        Dim recnt As String
         '送信アドレス表示
-        recnt = mailer.recnt()
-        'テキスト表示
-        sendtxt.Text = recnt
+        sendtxt.Text = mailer.recnt()
 
         'POP
-        Dim rpasw As String
-        rpasw = mailer.repasw()
-        pastxt.Text = rpasw
+        pastxt.Text = mailer.repasw()
 
         '無効
         sendtxt.Enabled = False     'メール
@@ -135,9 +127,7 @@ Public Class Form1
         Button8.Enabled = False
 
         'RECIEVE
-        Dim enty As String
-        enty = mailer.reto()
-        totxt.Text = enty
+        totxt.Text = mailer.reto()
 #End Region
 
 
@@ -185,38 +175,38 @@ Public Class Form1
         For cnty = 0 To 5
             ' The six TextBox20..25 boxes run left to right from cell 12, one cell width apart: x
             ' = _tlox(12) + _tsiw(12) * n + 1.
-            Dim tbox4 As New TextBox
+            Dim tbox20 As New TextBox
             'startは固定
-            tbox4.Location = New Point( _
+            tbox20.Location = New Point( _
                     _tlox(12) + _tsiw(12) * cnty + 1, _
                     _tloy(12) + 1)
 
-            tbox4.Multiline = True
-            tbox4.TabIndex = 20 + cnty
-            tbox4.Name = "TextBox" + CStr(20 + cnty)
-            tbox4.Size = New Size( _
+            tbox20.Multiline = True
+            tbox20.TabIndex = 20 + cnty
+            tbox20.Name = "TextBox" + CStr(20 + cnty)
+            tbox20.Size = New Size( _
                     _tsiw(12) - 1, _
                     _tsih(12) - 1)
 
-            tbox4.BorderStyle = System.Windows.Forms.BorderStyle.None
+            tbox20.BorderStyle = System.Windows.Forms.BorderStyle.None
             ' The IME is closed on the numeric boxes so typed digits stay half-width, which is
             ' what txteror accepts.
-            tbox4.ImeMode = Windows.Forms.ImeMode.Close
+            tbox20.ImeMode = Windows.Forms.ImeMode.Close
             'ここで図面枠にテキストボックスを追加
-            tbox4.Font = New Font( _
+            tbox20.Font = New Font( _
                     "ＭＳ Ｐゴシック", 12, FontStyle.Regular)
-            tbox4.TextAlign = HorizontalAlignment.Center
+            tbox20.TextAlign = HorizontalAlignment.Center
             ' As children of PictureBox1 these boxes are placed in image coordinates and are drawn
             ' by DrawToBitmap when printing.
-            PictureBox1.Controls.Add(tbox4)
+            PictureBox1.Controls.Add(tbox20)
 
             If txtst > 0 Then
                 '配置するコントロールのテキストを変更
                 Me.Controls("Panel1").Controls("PictureBox1") _
-                .Controls(tbox4.Name).Text = _txtst(cnty + TXT_NUM)
+                .Controls(tbox20.Name).Text = _txtst(cnty + TXT_NUM)
             End If
-            artxt.Add(tbox4)
-            AddHandler tbox4.TextChanged, _
+            artxt.Add(tbox20)
+            AddHandler tbox20.TextChanged, _
             AddressOf TextBox_TextChanged
         Next
 #End Region
@@ -313,33 +303,33 @@ Public Class Form1
 
         Dim cnte As Integer
         For cnte = 0 To 11
-            Dim tbox150 As New TextBox
+            Dim tbox90 As New TextBox
             'LOCATIONを作成
-            tbox150.Location = New Point( _
+            tbox90.Location = New Point( _
                     _tlox(16) + 1, _
                     _tloy(16) + _tsih(16) * cnte + 1)
-            tbox150.Multiline = True
-            tbox150.Size = New Size( _
+            tbox90.Multiline = True
+            tbox90.Size = New Size( _
                     _tsiw(16) - 1, _
                     _tsih(16) - 1)
-            tbox150.BorderStyle = System.Windows.Forms.BorderStyle.None
+            tbox90.BorderStyle = System.Windows.Forms.BorderStyle.None
             ' These boxes are named TextBox90..101 and use the cell of column 16, while the loop
             ' for column 19 names TextBox150..161. Saving and restoring follow the control names,
             ' and artxt follows creation order, which here matches the name order.
-            tbox150.Name = "TextBox" + CStr(90 + cnte)
-            tbox150.TabIndex = 33 + cnte * 8
-            tbox150.ImeMode = Windows.Forms.ImeMode.Close
-            tbox150.Font = New Font( _
+            tbox90.Name = "TextBox" + CStr(90 + cnte)
+            tbox90.TabIndex = 33 + cnte * 8
+            tbox90.ImeMode = Windows.Forms.ImeMode.Close
+            tbox90.Font = New Font( _
                     "ＭＳ Ｐゴシック", 12, FontStyle.Regular)
-            tbox150.TextAlign = HorizontalAlignment.Center
-            PictureBox1.Controls.Add(tbox150)
+            tbox90.TextAlign = HorizontalAlignment.Center
+            PictureBox1.Controls.Add(tbox90)
             If txtst > 0 Then
                 '配置するコントロールのテキストを変更
                 Me.Controls("Panel1").Controls("PictureBox1") _
-                .Controls(tbox150.Name).Text = _txtst(cnte + 55)
+                .Controls(tbox90.Name).Text = _txtst(cnte + 55)
             End If
-            artxt.Add(tbox150)
-            AddHandler tbox150.TextChanged, _
+            artxt.Add(tbox90)
+            AddHandler tbox90.TextChanged, _
             AddressOf TextBox_TextChanged
         Next
 
@@ -405,30 +395,30 @@ Public Class Form1
 
         Dim cnts As Integer
         For cnts = 0 To 11
-            Dim tbox90 As New TextBox
+            Dim tbox150 As New TextBox
             'LOCATIONを作成
-            tbox90.Location = New Point( _
+            tbox150.Location = New Point( _
                     _tlox(19) + 1, _
                     _tloy(19) + _tsih(19) * cnts + 1)
-            tbox90.Multiline = True
-            tbox90.Size = New Size( _
+            tbox150.Multiline = True
+            tbox150.Size = New Size( _
                     _tsiw(19) - 1, _
                     _tsih(19) - 1)
-            tbox90.Name = "TextBox" + CStr(150 + cnts)
-            tbox90.BorderStyle = System.Windows.Forms.BorderStyle.None
-            tbox90.TabIndex = 36 + cnts * 8
-            tbox90.ImeMode = Windows.Forms.ImeMode.Close
-            tbox90.Font = New Font( _
+            tbox150.Name = "TextBox" + CStr(150 + cnts)
+            tbox150.BorderStyle = System.Windows.Forms.BorderStyle.None
+            tbox150.TabIndex = 36 + cnts * 8
+            tbox150.ImeMode = Windows.Forms.ImeMode.Close
+            tbox150.Font = New Font( _
                     "ＭＳ Ｐゴシック", 12, FontStyle.Regular)
-            tbox90.TextAlign = HorizontalAlignment.Center
-            PictureBox1.Controls.Add(tbox90)
+            tbox150.TextAlign = HorizontalAlignment.Center
+            PictureBox1.Controls.Add(tbox150)
             If txtst > 0 Then
                 '配置するコントロールのテキストを変更
                 Me.Controls("Panel1").Controls("PictureBox1") _
-                .Controls(tbox90.Name).Text = _txtst(cnts + 91)
+                .Controls(tbox150.Name).Text = _txtst(cnts + 91)
             End If
-            artxt.Add(tbox90)
-            AddHandler tbox90.TextChanged, _
+            artxt.Add(tbox150)
+            AddHandler tbox150.TextChanged, _
             AddressOf TextBox_TextChanged
         Next
 
@@ -1116,7 +1106,7 @@ Public Class Form1
 
     ''' <summary>
     ''' Appends one saved value. Values must arrive in the slot order sendvalues writes, since
-    ''' Form1_Load reads them back by position.
+    ''' Form1_Shown reads them back by position.
     ''' </summary>
     Public Sub txtst(ByVal item As String)
         _txtst.Add(item)
@@ -1261,7 +1251,7 @@ Public Class Form1
         ' Sends all 266 sheet values to fileworks in a fixed order. The order is TextBox1..13
         ' (slots 0..12), TextBox20..25 (13..18), the eight 12-row columns 30, 50, 70, 90, 110,
         ' 130, 150 and 170 (19..114), TextBox190..196 (115..121), then the eight 18-row columns
-        ' 200..340 (122..265). Form1_Load reads _txtst back by these same slots, so a change here
+        ' 200..340 (122..265). Form1_Shown reads _txtst back by these same slots, so a change here
         ' needs the same change there.
         Dim boxname As String
 
@@ -1465,12 +1455,9 @@ Public Class Form1
             ByVal e As System.EventArgs) Handles Button5.Click
         '送信アドレス保存
 
-        setxt = sendtxt.Text
+        mailer.sendcnt = sendtxt.Text
 
-        Dim accountmailer As gmaile = New gmaile
-        accountmailer.sendcnt = setxt
-
-        accountmailer.svcnt()
+        mailer.svcnt()
 
         Button5.Enabled = False    '保存系 
         sendtxt.Enabled = False     'メール
@@ -1479,9 +1466,7 @@ Public Class Form1
     Private Sub Button8_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles Button8.Click
 
-        patxt = pastxt.Text
-
-        mailer.pasword = patxt
+        mailer.pasword = pastxt.Text
 
         mailer.svpasw()
         Button8.Enabled = False    '保存系 
@@ -1492,9 +1477,7 @@ Public Class Form1
     Private Sub Button6_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles Button6.Click
 
-        ttxt = totxt.Text
-
-        mailer.tocnt = ttxt
+        mailer.tocnt = totxt.Text
 
         mailer.svto()
 
